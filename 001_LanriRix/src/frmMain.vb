@@ -15,7 +15,7 @@ Partial Public Class frmMain
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        If GetOut = 1 Then Close()
+        If GetOut = 1 Then Close() : Exit Sub
 
         Version = "931025"
 
@@ -80,6 +80,16 @@ Partial Public Class frmMain
         PanelRoundCol.Top = 107
 
         Place = "Interior"
+
+    End Sub
+
+    Private Sub ClearInput()
+
+        'Empty the input boxes so that LoadDefaults starts a clean design
+        For Each Box As TextBox In {txtProjectName, txtSlabT, txtEffD, txtMinPT, txtConcStrength, txtTopCover, txtBotCover,
+                                    txtColXDim, txtColYDim, txtVuRect, txtMuXRect, txtMuYRect, txtColDia, txtVuCirc, txtMuXCirc, txtMuYCirc}
+            Box.Text = ""
+        Next
 
     End Sub
 
