@@ -330,7 +330,7 @@ NoShearStuds1:
         e.Graphics.DrawString(sMessage, StandardFont, Brushes.Black, XLocation, yposTop)
 
         ' With no studs required, the job ends here with HasMorePages False, so page two is never
-        ' requested.
+        ' requested, and Page is reset for the next job.
         If Math.Abs(StressMax1) < StressAllow1 Then
             yposTop += iLineHeight * 2
             Using _CustomFont = New Font("Times New Roman", 10, FontStyle.Bold)
@@ -340,14 +340,15 @@ NoShearStuds1:
                 e.Graphics.DrawString(sMessage, _CustomFont, Brushes.Black, XLocation, yposTop)
             End Using
             e.HasMorePages = False
+            Page = 0
             Exit Sub
 
         End If
 
         yposTop += iLineHeight * 4
         ' Above vnMax, section 2 is not printed. HasMorePages stays at its default of False, so
-        ' the job ends after page one.
-        If Math.Abs(StressMax1) > vnMax Then Exit Sub
+        ' the job ends after page one and Page is reset for the next job.
+        If Math.Abs(StressMax1) > vnMax Then Page = 0 : Exit Sub
 
         Using _CustomFont = New Font("Times New Roman", 10, FontStyle.Bold)
             sMessage = "CRITICAL SECTION #2 DATA"
@@ -1097,8 +1098,7 @@ SkipLeftRails:
 
         ' Page two is always the last page.
         e.HasMorePages = False
-        ' Page is reset only here. A job that stops after page one (no studs, or stress above
-        ' vnMax) leaves the counter at 1.
+        ' Page is reset here, and where a job stops after page one, so each job starts at page one.
         Page = 0
     End Sub
 End Class
