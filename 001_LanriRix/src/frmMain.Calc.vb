@@ -31,10 +31,11 @@ Partial Public Class frmMain
 
         '---Critical section 1
         CalcAllowStress(EffD, Bo1, BetaP1, ConcFc, Prestress)
-        ' Vu acts at the column centre, EccX1 and EccY1 from the section's centroid. Its moment is
-        ' added to Mu, on the safe side, as the stresses are taken on the inside face.
-        Mvx1 = GammaVx1 * (MuX + Vu * EccY1)
-        Mvy1 = GammaVy1 * (MuY + Vu * EccX1)
+        ' Vu acts at the column centre, EccX1 and EccY1 off the section's centroid, so the moment
+        ' about the centroidal axes is Mu less Vu times the eccentricity. Stresses are taken on the
+        ' inside face.
+        Mvx1 = GammaVx1 * (MuX - Vu * EccY1)
+        Mvy1 = GammaVy1 * (MuY - Vu * EccX1)
         StressMax1 = Vu / Ac1 + Mvx1 * y1 / Ix1 + Mvy1 * x1 / Iy1
 
         ' The largest stress that headed studs allow, ACI 318-19 22.6.6.2.
@@ -42,12 +43,12 @@ Partial Public Class frmMain
 
         ' The same tests as the printed report's.
         If Math.Abs(StressMax1) < StressAllow1 Then
-            MessageBox.Show("No Shear Studs Required", "Results", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show("No Shear Studs Required", "No Shear Studs", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
         End If
 
         If Math.Abs(StressMax1) > vnMax Then
-            MessageBox.Show("The Stress is Too High - Shear Studs Are Not Allowed", "Results", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            MessageBox.Show("The Stress is Too High - Shear Studs Are Not Allowed", "Stress Too High", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
         End If
 
@@ -88,8 +89,8 @@ Partial Public Class frmMain
         Do
             NumStuds = NumStuds + 1
             CalcRectSect2Props(Lx2, Ly2, Bo2, Ac2, GammaVx2, GammaVy2, Ix2, Iy2, x2, y2)
-            Mvx2 = GammaVx2 * (MuX + Vu * EccY2)
-            Mvy2 = GammaVy2 * (MuY + Vu * EccX2)
+            Mvx2 = GammaVx2 * (MuX - Vu * EccY2)
+            Mvy2 = GammaVy2 * (MuY - Vu * EccX2)
             StressMax2 = Vu / Ac2 + Mvx2 * xcy2 / Ix2 + Mvy2 * xcx2 / Iy2
         Loop While StressMax2 > StressAllow2
 
