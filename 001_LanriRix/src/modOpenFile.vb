@@ -55,7 +55,7 @@ Module modOpenFile
                     Else
                         frmMain.RadioACI.Checked = True
                     End If
-                    ' A stud size other than these three leaves the stud options as they were.
+                    ' A stud size other than these four leaves the stud options as they were.
                     If StudSize = "3/8" Then
                         frmMain.Radio38Stud.Checked = True
                     End If
@@ -64,6 +64,9 @@ Module modOpenFile
                     End If
                     If StudSize = "5/8" Then
                         frmMain.Radio58Stud.Checked = True
+                    End If
+                    If StudSize = "3/4" Then
+                        frmMain.Radio34Stud.Checked = True
                     End If
                     Place = frmMain.LocationCombo.Text
                     ' Any shape other than "Rectangular", including an empty line, shows the round
