@@ -31,18 +31,13 @@ Public Class MainFormTests
 
     <Fact>
     Public Sub AStartThatFailedTheCheckClosesFrmMainBeforeItsDisclaimer()
-        DeclineDisclaimer = True
-        Try
-            RunOnUiThread(Sub()
-                              GetOut = 1
-                              Version = Nothing
-                              Dim Main As frmMain = ShowMain()
-                              Assert.True(Main.IsDisposed)
-                              Assert.Null(Version)
-                          End Sub)
-        Finally
-            DeclineDisclaimer = False
-        End Try
+        RunOnUiThread(Sub()
+                          GetOut = 1
+                          Version = Nothing
+                          Dim Main As frmMain = ShowMain()
+                          Assert.True(Main.IsDisposed)
+                          Assert.Null(Version)
+                      End Sub)
     End Sub
 
     <Fact>
