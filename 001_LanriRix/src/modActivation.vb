@@ -40,7 +40,8 @@ Module modActivation
 
     ' With no issued code nothing is accepted, whatever was typed.
     Function CodeAccepted() As Boolean
-        Return ACTIVATION IsNot Nothing AndAlso UserTypedCode = ACTIVATION
+        Dim Issued As Object = ACTIVATION
+        Return Issued IsNot Nothing AndAlso UserTypedCode = Issued
     End Function
 
     Sub WRITEUSER()

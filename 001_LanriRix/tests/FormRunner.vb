@@ -5,8 +5,8 @@ Imports System.Threading
 ''' <summary>
 ''' Runs a test's steps on a thread of their own, the program's one UI thread with its own default
 ''' forms, and answers the dialogs that open meanwhile: the disclaimer is accepted (or declined),
-''' User Information is filled in and saved, a file dialog takes FilePath, the print dialog is confirmed, and a message box is
-''' closed with its caption kept in Captions.
+''' User Information is filled in and saved, a file dialog takes FilePath, the print dialog is
+''' confirmed, and a message box is closed with its caption kept in Captions.
 ''' </summary>
 Module FormRunner
 
