@@ -48,17 +48,18 @@ Public Class PrintTests
     Public Sub PrintWritesTheReportToThePrinter()
         Dim Printed As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
         Directory.CreateDirectory(Printed)
-        Dim Before As Integer = Directory.GetFiles(Printed, "*.pdf").Length
+        Dim Started As Date = Date.Now.AddSeconds(-1)
+        Dim Written = Function() Directory.GetFiles(Printed, "*.pdf").Count(Function(F) File.GetLastWriteTime(F) >= Started)
         RunOnUiThread(Sub()
                           Dim Main As frmMain = ShowMain()
                           Main.PrintToolStripButton.PerformClick()
                       End Sub)
         Dim Waited As Integer = 0
-        Do While Directory.GetFiles(Printed, "*.pdf").Length = Before AndAlso Waited < 60
+        Do While Written() = 0 AndAlso Waited < 60
             Threading.Thread.Sleep(500)
             Waited += 1
         Loop
-        Assert.Equal(Before + 1, Directory.GetFiles(Printed, "*.pdf").Length)
+        Assert.Equal(1, Written())
     End Sub
 
 End Class
