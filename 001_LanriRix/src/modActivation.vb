@@ -3,7 +3,7 @@ Imports System.IO
 Module modActivation
 
     ' The user's file: the name on the first line, the typed activation code on the second.
-    Private ReadOnly UserFile As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "LanriRix", "User.txt")
+    Friend ReadOnly UserFile As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "LanriRix", "User.txt")
 
     ''' <summary>
     ''' The program's start: the activation check runs before frmMain loads, and GetOut = 1 makes

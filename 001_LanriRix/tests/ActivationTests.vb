@@ -2,8 +2,6 @@ Imports System.IO
 
 Public Class ActivationTests
 
-    Private ReadOnly UserFile As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "LanriRix", "User.txt")
-
     <Fact>
     Public Sub SaveWritesTheUserThatTheStartReadsBackAndTheCheckRefuses()
         UserName = "Jane Tester"
