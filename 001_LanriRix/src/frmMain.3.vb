@@ -482,7 +482,10 @@ Partial Public Class frmMain
         ' The preview always renders PrintDocument1 and opens maximized.
         PrintPreviewDialog1.WindowState = FormWindowState.Maximized
         PrintPreviewDialog1.Document = PrintDocument1
+        ' Mono's preview leaves its own controller on the document: put the printer's back for Print.
+        Dim Controller As PrintController = PrintDocument1.PrintController
         PrintPreviewDialog1.ShowDialog()
+        PrintDocument1.PrintController = Controller
     End Sub
 #End Region
 

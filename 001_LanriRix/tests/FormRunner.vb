@@ -6,7 +6,8 @@ Imports System.Threading
 ''' Runs a test's steps on a thread of their own, the program's one UI thread with its own default
 ''' forms, and answers the dialogs that open meanwhile: the disclaimer is accepted (or declined),
 ''' User Information is filled in and saved, a file dialog takes FilePath, the print dialog is
-''' confirmed, and a message box is closed with its caption kept in Captions.
+''' confirmed, and a message box, or a print preview once it has its pages, is closed with its
+''' caption kept in Captions.
 ''' </summary>
 Module FormRunner
 
@@ -63,11 +64,23 @@ Module FormRunner
                 Dialog.Controls.OfType(Of Button).First(Function(Button) Button.Text = "Save" OrElse Button.Text = "Open").PerformClick()
             ElseIf Dialog.Text = "Print" Then
                 Dialog.Controls.OfType(Of Button).First(Function(Button) Button.Text = "OK").PerformClick()
+            ElseIf TypeOf Dialog Is PrintPreviewDialog AndAlso Not HasPages(CType(Dialog, PrintPreviewDialog).PrintPreviewControl) Then
+                Continue For
             Else
                 Captions.Add(Dialog.Text)
                 Dialog.Close()
             End If
         Next
     End Sub
+
+    ''' <summary>
+    ''' A preview keeps StartPage below its page count only once it has drawn its pages.
+    ''' </summary>
+    Private Function HasPages(ByVal Preview As PrintPreviewControl) As Boolean
+        Dim Shown As Integer = Preview.StartPage
+        Preview.StartPage = Integer.MaxValue
+        HasPages = Preview.StartPage < Integer.MaxValue
+        Preview.StartPage = Shown
+    End Function
 
 End Module

@@ -44,22 +44,36 @@ Public Class PrintTests
                       End Sub)
     End Sub
 
-    <Fact>
-    Public Sub PrintWritesTheReportToThePrinter()
+    ''' <summary>
+    ''' The PDFs that the print queue writes under $HOME/PDF for the steps, waiting up to 30 s.
+    ''' </summary>
+    Private Shared Function PdfsPrintedBy(ByVal Steps As Action) As Integer
         Dim Printed As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
         Directory.CreateDirectory(Printed)
         Dim Started As Date = Date.Now.AddSeconds(-1)
         Dim Written = Function() Directory.GetFiles(Printed, "*.pdf").Count(Function(F) File.GetLastWriteTime(F) >= Started)
-        RunOnUiThread(Sub()
-                          Dim Main As frmMain = ShowMain()
-                          Main.PrintToolStripButton.PerformClick()
-                      End Sub)
+        RunOnUiThread(Steps)
         Dim Waited As Integer = 0
         Do While Written() = 0 AndAlso Waited < 60
             Threading.Thread.Sleep(500)
             Waited += 1
         Loop
-        Assert.Equal(1, Written())
+        Return Written()
+    End Function
+
+    <Fact>
+    Public Sub PrintWritesTheReportToThePrinter()
+        Assert.Equal(1, PdfsPrintedBy(Sub() ShowMain().PrintToolStripButton.PerformClick()))
+    End Sub
+
+    <Fact>
+    Public Sub PrintAfterPrintPreviewStillWritesTheReportToThePrinter()
+        Assert.Equal(1, PdfsPrintedBy(Sub()
+                                          Dim Main As frmMain = ShowMain()
+                                          Main.PrintPreviewToolStripMenuItem.PerformClick()
+                                          Assert.Equal({Main.PrintPreviewDialog1.Text}, Captions)
+                                          Main.PrintToolStripMenuItem.PerformClick()
+                                      End Sub))
     End Sub
 
 End Class
