@@ -34,16 +34,6 @@ Public Class PrintTests
                       End Sub)
     End Sub
 
-    <Fact>
-    Public Sub PrintPreviewShowsTheReport()
-        RunOnUiThread(Sub()
-                          Dim Main As frmMain = ShowMain()
-                          Main.PrintPreviewToolStripMenuItem.PerformClick()
-                          Assert.Equal({Main.PrintPreviewDialog1.Text}, Captions)
-                          Assert.Same(Main.PrintDocument1, Main.PrintPreviewDialog1.Document)
-                      End Sub)
-    End Sub
-
     ''' <summary>
     ''' The PDFs that the print queue writes under $HOME/PDF for the steps, waiting up to 30 s.
     ''' </summary>
@@ -67,11 +57,12 @@ Public Class PrintTests
     End Sub
 
     <Fact>
-    Public Sub PrintAfterPrintPreviewStillWritesTheReportToThePrinter()
+    Public Sub PrintPreviewShowsTheReportAndPrintAfterItStillWritesItToThePrinter()
         Assert.Equal(1, PdfsPrintedBy(Sub()
                                           Dim Main As frmMain = ShowMain()
                                           Main.PrintPreviewToolStripMenuItem.PerformClick()
                                           Assert.Equal({Main.PrintPreviewDialog1.Text}, Captions)
+                                          Assert.Same(Main.PrintDocument1, Main.PrintPreviewDialog1.Document)
                                           Main.PrintToolStripMenuItem.PerformClick()
                                       End Sub))
     End Sub
