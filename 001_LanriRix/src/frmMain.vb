@@ -137,7 +137,13 @@ Partial Public Class frmMain
         ' warning. The warning never stops the calculation.
         If Val(txtMinPT.Text) > 0.1 And Val(txtMinPT.Text) < 125 Then MessageBox.Show("The minimum F/A for a prestressed slab is 125psi", "Minimum P/T", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
-        StoreData()
+        ' A box left blank or holding text that is not a number stops the calculation with a message.
+        Try
+            StoreData()
+        Catch ex As InvalidCastException
+            MessageBox.Show("Enter a number in each input box.", "Input Not a Number", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End Try
 
         If RadioRectCol.Checked = True Then
 
@@ -189,7 +195,8 @@ Partial Public Class frmMain
 
         If RadioESR.Checked = True Then VcCoeff = 1.5 Else VcCoeff = 3
 
-        ' These fields have no blank guard, so each must hold a number or CSng throws.
+        ' These fields have no blank guard, so each must hold a number or CSng throws, and
+        ' btnCalc_Click then stops with its message.
         SlabT = CSng(txtSlabT.Text)
 
         EffD = CSng(txtEffD.Text)
@@ -279,7 +286,7 @@ Partial Public Class frmMain
         If RadioRectCol.Checked = True Then ColShape = "Rectangular" Else ColShape = "Round"
 
         ' Blank boxes get "0" written back, because CSng of an empty string throws. Text that is
-        ' not a number still throws.
+        ' not a number still throws, and btnCalc_Click stops with its message.
         If txtColXDim.Text = "" Then txtColXDim.Text = 0
 
         If txtColYDim.Text = "" Then txtColYDim.Text = 0

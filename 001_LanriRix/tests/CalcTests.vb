@@ -87,6 +87,20 @@ Public Class CalcTests
                       End Sub)
     End Sub
 
+    <Fact>
+    Public Sub AnInputThatIsNotANumberIsToldAndNothingIsCalculated()
+        RunOnUiThread(Sub()
+                          Dim Main As frmMain = ShowMain()
+                          Main.txtSlabT.Text = ""
+                          Main.btnCalc.PerformClick()
+                          Main.txtSlabT.Text = "8"
+                          Main.txtColXDim.Text = "24 in."
+                          Main.btnCalc.PerformClick()
+                          Assert.Equal({"Input Not a Number", "Input Not a Number"}, Captions)
+                          Assert.False(Main.PanelResults.Visible Or Main.PictureBoxPlanView.Visible)
+                      End Sub)
+    End Sub
+
     ' 12 x 12 column and d = 8 for the rectangle, 16 in. and d = 8 for the round column.
     <Theory>
     <InlineData("Interior", 80.0, 0.0, 0.0, 75.398)>
