@@ -281,9 +281,9 @@ Partial Public Class frmMain
                     Else
                         XIncrement = 250.0! - (ColDia * Scale) / 2.0! - LRail * Scale
                     End If
+                    ' The rails step down from the column's top face.
+                    YIncrement = 250.0! - (ColYDim / 2.0!) * Scale
                     For Index = 1 To SpacingIncrement
-                        ' The rails step down from whatever YIncrement holds at this point, so
-                        ' this block depends on the lines just above it.
                         YIncrement = YIncrement + Divisor * Scale
                         e.Graphics.DrawRectangle(Pens.Black, XIncrement, YIncrement, LRail * Scale, RailW * Scale)
                     Next
@@ -345,9 +345,9 @@ Partial Public Class frmMain
                 Else
                     XIncrement = 250.0! + (ColDia * Scale) / 2.0!
                 End If
+                ' The right-face inner rails also step down from the column's top face.
+                YIncrement = 250.0! - (ColYDim / 2.0!) * Scale
                 For Index = 1 To SpacingIncrement
-                    ' The right-face inner rails also step from the YIncrement left by the stud
-                    ' row just above.
                     YIncrement = YIncrement + Divisor * Scale
                     e.Graphics.DrawRectangle(Pens.Black, XIncrement, YIncrement, LRail * Scale, RailW * Scale)
                 Next

@@ -842,11 +842,9 @@ SkipTopRails:
                     ValueX = 250 - ColDia * scale / 2 - LRail * scale + XOffset
                 End If
 
-                'Do the rails
+                'Do the rails, stepping down from the column's top face
+                ValueY = 250 - ColYDim / 2 * scale + Yoffset
                 For i = 1 To numSegments
-                    ' ValueY is not reset before this loop. It carries the stud position set at
-                    ' 763 (the column top face plus (RailW/2 - 0.75)·scale), so editing or moving
-                    ' that line shifts every extra left rail.
                     ValueY = ValueY + (YIncrementLength) * scale
                     e.Graphics.DrawRectangle(Pens.Black, ValueX, ValueY, LRail * scale, RailW * scale)
                 Next i
@@ -920,11 +918,9 @@ SkipLeftRails:
                     ValueX = 250 + ColDia * scale / 2 + XOffset
                 End If
 
-                'Do the rails
+                'Do the rails, stepping down from the column's top face
+                ValueY = 250 - ColYDim / 2 * scale + Yoffset
                 For i = 1 To numSegments
-                    ' ValueY is not reset here either. It continues from the stud position set at
-                    ' 838, so these extra right rails depend on that line staying as it is and
-                    ' staying just above.
                     ValueY = ValueY + (YIncrementLength) * scale
                     e.Graphics.DrawRectangle(Pens.Black, ValueX, ValueY, LRail * scale, RailW * scale)
                 Next i
