@@ -387,6 +387,7 @@ Partial Public Class frmMain
                 If Not FontStyle Is Nothing Then FontStyle.Dispose()
             End Try
         End If
+        DrawingFont.Dispose()
     End Sub
 
 End Class

@@ -180,6 +180,10 @@ Partial Public Class frmMain
 
         End If
 
+        fntTnR8.Dispose()
+        StringTnR.Dispose()
+        RailPen.Dispose()
+
     End Sub
 
 #End Region

@@ -20,7 +20,7 @@ Partial Public Class frmMain
         Page = Page + 1
 
         ' Any call after the fourth draws nothing.
-        If Page > 4 Then Exit Sub
+        If Page > 4 Then StandardFont.Dispose() : Exit Sub
 
         ' Page two jumps past all page-one drawing. Only the local font, line height and
         ' e.MarginBounds carry over into it.
@@ -341,6 +341,7 @@ NoShearStuds1:
             End Using
             e.HasMorePages = False
             Page = 0
+            StandardFont.Dispose()
             Exit Sub
 
         End If
@@ -348,7 +349,7 @@ NoShearStuds1:
         yposTop += iLineHeight * 4
         ' Above vnMax, section 2 is not printed. HasMorePages stays at its default of False, so
         ' the job ends after page one and Page is reset for the next job.
-        If Math.Abs(StressMax1) > vnMax Then Page = 0 : Exit Sub
+        If Math.Abs(StressMax1) > vnMax Then Page = 0 : StandardFont.Dispose() : Exit Sub
 
         Using _CustomFont = New Font("Times New Roman", 10, FontStyle.Bold)
             sMessage = "CRITICAL SECTION #2 DATA"
@@ -471,6 +472,7 @@ NoShearStuds1:
         ' This is the only path that requests page two. It is reached only when studs are required
         ' and the stress is within vnMax.
         e.HasMorePages = True
+        StandardFont.Dispose()
         Exit Sub
 
 ' Page two restarts at the top margin. iLineHeight is recomputed for this call from the same font.
@@ -1096,5 +1098,8 @@ SkipLeftRails:
         e.HasMorePages = False
         ' Page is reset here, and where a job stops after page one, so each job starts at page one.
         Page = 0
+        StandardFont.Dispose()
+        DimensionFont.Dispose()
+        ArrowPen.Dispose()
     End Sub
 End Class
