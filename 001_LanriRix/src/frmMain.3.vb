@@ -356,7 +356,6 @@ Partial Public Class frmMain
         ' "-" has Val 0, so the check fires only once a digit follows.
         If Val(txtMuXCirc.Text) < 0 Then
             txtMuXCirc.Text = "0"
-            MessageBox.Show("Version: " & Version, "Version", MessageBoxButtons.OK, MessageBoxIcon.Information)
             MessageBox.Show("Only Positive Values of Mu are allowed. Stresses are calculated on the inside face of the critical section and negative Mu values decrease the direct shear stress. It is conservative for most cases to use Mu = 0.  If you have an unusual case calculate the stresses by hand.", "Only Positive Mu Values Allowed", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
         PictureBoxPlanView.Visible = False
