@@ -137,7 +137,8 @@ Partial Public Class frmMain
         ' warning. The warning never stops the calculation.
         If Val(txtMinPT.Text) > 0.1 And Val(txtMinPT.Text) < 125 Then MessageBox.Show("The minimum F/A for a prestressed slab is 125psi", "Minimum P/T", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
-        ' A box left blank or holding text that is not a number stops the calculation with a message.
+        ' A blank slab, d, cover, F/A or f'c box, or any box holding text that is not a number, stops the
+        ' calculation with a message (blank column and load boxes are taken as 0).
         Try
             StoreData()
         Catch ex As InvalidCastException
