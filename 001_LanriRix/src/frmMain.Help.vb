@@ -2,9 +2,6 @@ Imports System.Drawing.Printing
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-    'Required by the Windows Form Designer
-    Private components As System.ComponentModel.IContainer
-
     Private Sub HelpToolStripButton_Click(sender As Object, e As EventArgs) Handles HelpToolStripButton.Click
 
     End Sub
@@ -19,18 +16,6 @@ Partial Public Class frmMain
 
     Private Sub lblTitle1_Click(sender As Object, e As EventArgs) Handles lblTitle1.Click
 
-    End Sub
-
-    <System.Diagnostics.DebuggerNonUserCode()>
-    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        Try
-            If disposing AndAlso components IsNot Nothing Then
-                components.Dispose()
-            End If
-        Finally
-            ' In Finally so the base form is still disposed if disposing the components throws.
-            MyBase.Dispose(disposing)
-        End Try
     End Sub
 
 End Class
