@@ -469,11 +469,11 @@ Partial Public Class frmMain
 
 #Region "New"
     ''' <summary>
-    ''' The load handler is called directly so the form is reset to whatever Form1_Load sets up.
+    ''' The load handler is called directly so the form is reset to whatever frmMain_Load sets up.
     ''' </summary>
     Private Sub NewToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewToolStripMenuItem.Click, NewToolStripButton.Click
         ClearInput()
-        Form1_Load(sender, e)
+        frmMain_Load(sender, e)
 
     End Sub
 #End Region

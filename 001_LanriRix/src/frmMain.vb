@@ -13,7 +13,7 @@ Partial Public Class frmMain
         End Get
     End Property
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         If GetOut = 1 Then Close() : Exit Sub
 

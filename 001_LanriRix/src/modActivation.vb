@@ -7,7 +7,7 @@ Module modActivation
 
     ''' <summary>
     ''' The program's start: the activation check runs before frmMain loads, and GetOut = 1 makes
-    ''' Form1_Load close frmMain.
+    ''' frmMain_Load close frmMain.
     ''' </summary>
     <STAThread()>
     Sub Main()
