@@ -13,8 +13,7 @@ Partial Public Class frmMain
 
 
     Private Sub PictureBoxRailElevation_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PictureBoxRailElevation.Paint
-        Dim fntTnR8 As Font = New Font("Times New Roman", 8)
-        Dim StringTnR As Font = New Font("Times New Roman", 8)
+        Dim DimensionFont As Font = New Font("Times New Roman", 8)
         Dim RailScale, RailX, RailY, SlabOffset As Single
         Dim RailPen As Pen = New Pen(Color.Black, 6)
         Dim strText As String
@@ -27,13 +26,13 @@ Partial Public Class frmMain
             SlabOffset = 100 '---offset of the slab away from the top of the picture box.
 
             '---set scale factor for drawing elevation.
-            Dim TempSD As Single 'Some valid combinations might return negative numbers.  Ex: SlabT-TopCover-BotCover-Hd-StemHeight=-.0001.
-            TempSD = SlabT - TopCover - BotCover
+            Dim StudZone As Single 'Some valid combinations might return negative numbers.  Ex: SlabT-TopCover-BotCover-Hd-StemHeight=-.0001.
+            StudZone = SlabT - TopCover - BotCover
             ' 600 and 120 are the pixel budgets for rail length and stud height; the smaller ratio
-            ' wins so both fit. Example: LRail = 30, TempSD = 6 gives Min(20, 20) = 20; LRail = 40
-            ' gives Min(15, 20) = 15, so length governs. For Single, a zero LRail or TempSD
+            ' wins so both fit. Example: LRail = 30, StudZone = 6 gives Min(20, 20) = 20; LRail = 40
+            ' gives Min(15, 20) = 15, so length governs. For Single, a zero LRail or StudZone
             ' divides to Infinity and the other term is used.
-            RailScale = Math.Min((600 / LRail), (120 / TempSD))
+            RailScale = Math.Min((600 / LRail), (120 / StudZone))
             ' This is the left end of the rail, centred on x = 350. Example: LRail = 30, scale 20
             ' gives 350 - 300 = 50, so the rail spans 50 to 650.
             RailX = 350 - LRail * RailScale / 2
@@ -84,8 +83,8 @@ Partial Public Class frmMain
             e.Graphics.DrawLine(RailPen, RailX, RailY, RailX + 6, RailY)
             e.Graphics.DrawLine(System.Drawing.Pens.Black, RailX, RailY, RailX + LRail * RailScale, RailY)
             strText = FormatNumber((LRail), 3) & " in."
-            SF_size = e.Graphics.MeasureString(strText, StringTnR)
-            e.Graphics.DrawString(strText, StringTnR, Brushes.Black, 350 - SF_size.Width / 2, RailY - 15)
+            SF_size = e.Graphics.MeasureString(strText, DimensionFont)
+            e.Graphics.DrawString(strText, DimensionFont, Brushes.Black, 350 - SF_size.Width / 2, RailY - 15)
 
             'DRAW SLAB THICKNESS ARROW
             RailX = 350 - LRail / 2 * RailScale - 10
@@ -93,16 +92,16 @@ Partial Public Class frmMain
             ' top of the heads.
             RailY = 250 - SlabOffset + RailT * RailScale
             e.Graphics.DrawLine(RailPen, RailX - 5, RailY, RailX - 5, RailY - 6)
-            ' This moves up by RailT + StemHeight + HeadT, which equals TempSD only because
+            ' This moves up by RailT + StemHeight + HeadT, which equals StudZone only because
             ' StemHeight is SlabT - RailT - TopCover - BotCover - HeadT. If StemHeight changes,
-            ' the arrow no longer matches the TempSD label.
+            ' the arrow no longer matches the StudZone label.
             RailY = RailY - RailT * RailScale - StemHeight * RailScale - HeadT * RailScale
             e.Graphics.DrawLine(RailPen, RailX - 5, RailY, RailX - 5, RailY + 6)
             e.Graphics.DrawLine(System.Drawing.Pens.Black, RailX - 5, RailY, RailX - 5, RailY + (StemHeight + HeadT + RailT) * RailScale)
-            strText = FormatNumber(TempSD, 2) & " in."
-            SF_size = e.Graphics.MeasureString(strText, StringTnR)
+            strText = FormatNumber(StudZone, 2) & " in."
+            SF_size = e.Graphics.MeasureString(strText, DimensionFont)
             ' The label is placed beside the middle of the stem.
-            e.Graphics.DrawString(strText, StringTnR, Brushes.Black, RailX + 5, 250 - SlabOffset - RailT * RailScale - StemHeight / 2 * RailScale)
+            e.Graphics.DrawString(strText, DimensionFont, Brushes.Black, RailX + 5, 250 - SlabOffset - RailT * RailScale - StemHeight / 2 * RailScale)
 
             'DRAW So
             RailX = 350 - LRail * RailScale / 2 + So * RailScale
@@ -115,10 +114,10 @@ Partial Public Class frmMain
             e.Graphics.DrawLine(RailPen, RailX, RailY, RailX + 6, RailY)
             e.Graphics.DrawLine(System.Drawing.Pens.Black, RailX, RailY, RailX + So * RailScale, RailY)
             strText = "So= " & FormatNumber((So), 3) & " in."
-            SF_size = e.Graphics.MeasureString(strText, StringTnR)
+            SF_size = e.Graphics.MeasureString(strText, DimensionFont)
             ' The label is centred on the midpoint of So.
             RailX = RailX + So / 2 * RailScale - SF_size.Width / 2
-            e.Graphics.DrawString(strText, StringTnR, Brushes.Black, RailX, RailY - 25)
+            e.Graphics.DrawString(strText, DimensionFont, Brushes.Black, RailX, RailY - 25)
 
             'DRAW S
             RailX = 350 - LRail * RailScale / 2 + So * RailScale + 3 * S * RailScale
@@ -129,31 +128,31 @@ Partial Public Class frmMain
             e.Graphics.DrawLine(RailPen, RailX, RailY, RailX + 6, RailY)
             e.Graphics.DrawLine(System.Drawing.Pens.Black, 350 - LRail * RailScale / 2 + So * RailScale + 2 * S * RailScale, RailY, 350 - LRail * RailScale / 2 + So * RailScale + 3 * S * RailScale, RailY)
             strText = "S= " & FormatNumber((S), 3) & " in. - Typ."
-            SF_size = e.Graphics.MeasureString(strText, StringTnR)
+            SF_size = e.Graphics.MeasureString(strText, DimensionFont)
             ' The label is centred at 2.5S, midway between the two dimensioned studs.
             RailX = 350 - LRail * RailScale / 2 + So * RailScale + 2.5 * S * RailScale - SF_size.Width / 2
-            e.Graphics.DrawString(strText, StringTnR, Brushes.Black, RailX, RailY - 25)
+            e.Graphics.DrawString(strText, DimensionFont, Brushes.Black, RailX, RailY - 25)
 
             'DRAW Dimension of Head
             RailX = 350 - LRail * RailScale / 2 + So * RailScale + (NumStuds - 1) * S * RailScale - HeadDia / 2 * RailScale
-            ' Heads top out at TempSD * RailScale above y = 150. The head dimension sits 5 px
+            ' Heads top out at StudZone * RailScale above y = 150. The head dimension sits 5 px
             ' higher, over the last stud.
-            RailY = 250 - SlabOffset - TempSD * RailScale - 5
+            RailY = 250 - SlabOffset - StudZone * RailScale - 5
             e.Graphics.DrawLine(RailPen, RailX, RailY, RailX - 6, RailY)
 
             e.Graphics.DrawLine(RailPen, RailX + HeadDia * RailScale, RailY, RailX + HeadDia * RailScale + 6, RailY)
 
             e.Graphics.DrawLine(System.Drawing.Pens.Black, RailX - 20, RailY, RailX + HeadDia * RailScale + 20, RailY)
             strText = FormatNumber((HeadDia), 3) & " in. "
-            SF_size = e.Graphics.MeasureString(strText, StringTnR)
+            SF_size = e.Graphics.MeasureString(strText, DimensionFont)
             RailX = RailX + HeadDia / 2 * RailScale - SF_size.Width / 2
             RailY = RailY - 20
-            e.Graphics.DrawString(strText, StringTnR, Brushes.Black, RailX, RailY)
+            e.Graphics.DrawString(strText, DimensionFont, Brushes.Black, RailX, RailY)
 
             'DRAW Stud Dimension
             RailX = 350 - LRail * RailScale / 2 + So * RailScale + (NumStuds - 1) * S * RailScale - StudDia / 2 * RailScale
-            ' The stud diameter dimension is placed at mid-height of TempSD on the last stud.
-            RailY = 250 - SlabOffset - TempSD * RailScale / 2 - 5
+            ' The stud diameter dimension is placed at mid-height of StudZone on the last stud.
+            RailY = 250 - SlabOffset - StudZone * RailScale / 2 - 5
             e.Graphics.DrawLine(RailPen, RailX, RailY, RailX - 6, RailY)
 
             e.Graphics.DrawLine(RailPen, RailX + StudDia * RailScale, RailY, RailX + StudDia * RailScale + 6, RailY)
@@ -165,23 +164,22 @@ Partial Public Class frmMain
             If StudDia = 0.5 Then strText = "1/2"""
             If StudDia = 0.625 Then strText = "5/8"""
             If StudDia = 0.75 Then strText = "3/4"""
-            SF_size = e.Graphics.MeasureString(strText, StringTnR)
+            SF_size = e.Graphics.MeasureString(strText, DimensionFont)
             RailX = RailX + StudDia * RailScale + 15
             RailY = RailY - 15
-            e.Graphics.DrawString(strText, StringTnR, Brushes.Black, RailX, RailY)
+            e.Graphics.DrawString(strText, DimensionFont, Brushes.Black, RailX, RailY)
 
             'DRAW ELEVATION LABEL
 
-            Using StringTnR10 As Font = New Font("Times New Roman", 10, FontStyle.Bold)
+            Using TitleFont As Font = New Font("Times New Roman", 10, FontStyle.Bold)
                 strText = "ELEVATION"
-                SF_size = e.Graphics.MeasureString(strText, StringTnR10)
-                e.Graphics.DrawString(strText, StringTnR10, Brushes.Black, 0, 0)
+                SF_size = e.Graphics.MeasureString(strText, TitleFont)
+                e.Graphics.DrawString(strText, TitleFont, Brushes.Black, 0, 0)
             End Using
 
         End If
 
-        fntTnR8.Dispose()
-        StringTnR.Dispose()
+        DimensionFont.Dispose()
         RailPen.Dispose()
 
     End Sub

@@ -374,17 +374,17 @@ Partial Public Class frmMain
 
             ' The title font is created on each paint and disposed in the Finally block, even if
             ' drawing throws.
-            Dim FontStyle As New Font("Times New Roman", 10, Drawing.FontStyle.Bold)
+            Dim TitleFont As New Font("Times New Roman", 10, FontStyle.Bold)
 
             Try
                 sMessage = "PLAN VIEW"
-                TextSize = e.Graphics.MeasureString(sMessage, FontStyle)
-                e.Graphics.DrawString(sMessage, FontStyle, Brushes.Black, 0, 0)
+                TextSize = e.Graphics.MeasureString(sMessage, TitleFont)
+                e.Graphics.DrawString(sMessage, TitleFont, Brushes.Black, 0, 0)
 
             Finally
                 ' The title is drawn only when DrawPlanViewBoolean is set, along with the rest of
                 ' the view.
-                If Not FontStyle Is Nothing Then FontStyle.Dispose()
+                If Not TitleFont Is Nothing Then TitleFont.Dispose()
             End Try
         End If
         DrawingFont.Dispose()

@@ -26,12 +26,12 @@ Partial Public Class frmMain
         ' e.MarginBounds carry over into it.
         If Page = 2 Then GoTo SecondPage
 
-        Using _CustomFont = New Font("Times New Roman", 12, FontStyle.Bold)
+        Using TitleFont = New Font("Times New Roman", 12, FontStyle.Bold)
             sMessage = "LANRIRIX DESIGN"
-            stringSize = e.Graphics.MeasureString(sMessage, _CustomFont)
+            stringSize = e.Graphics.MeasureString(sMessage, TitleFont)
             ' 425 is the centre line for titles, and subtracting half the measured width centres
             ' the text. For example, a width of 150 starts it at 350.
-            e.Graphics.DrawString(sMessage, _CustomFont, Brushes.Black, 425 - stringSize.Width / 2, yposTop)
+            e.Graphics.DrawString(sMessage, TitleFont, Brushes.Black, 425 - stringSize.Width / 2, yposTop)
         End Using
         yposTop = yposTop + iLineHeight * 2
 
@@ -47,11 +47,11 @@ Partial Public Class frmMain
         e.Graphics.DrawString(sMessage, StandardFont, Brushes.Black, XLocation, yposTop)
         yposTop += iLineHeight * 1
 
-        Using _CustomFont = New Font("Times New Roman", 8, FontStyle.Italic)
+        Using ItalicFont = New Font("Times New Roman", 8, FontStyle.Italic)
             XLocation = 100
             sMessage = """Post-Tensioned Concrete Principles and Practice"""
-            stringSize = e.Graphics.MeasureString(sMessage, _CustomFont)
-            e.Graphics.DrawString(sMessage, _CustomFont, Brushes.Black, XLocation, yposTop)
+            stringSize = e.Graphics.MeasureString(sMessage, ItalicFont)
+            e.Graphics.DrawString(sMessage, ItalicFont, Brushes.Black, XLocation, yposTop)
         End Using
         ' The italic title is followed on the same line by plain text, which starts where the
         ' measured italic run ends.
@@ -69,9 +69,9 @@ Partial Public Class frmMain
 
 
         yposTop += iLineHeight * 3
-        Using _CustomFont = New Font("Times New Roman", 10, FontStyle.Bold)
+        Using HeadingFont = New Font("Times New Roman", 10, FontStyle.Bold)
             sMessage = "INPUT DATA"
-            e.Graphics.DrawString(sMessage, _CustomFont, Brushes.Black, 100, yposTop)
+            e.Graphics.DrawString(sMessage, HeadingFont, Brushes.Black, 100, yposTop)
         End Using
         yposTop += iLineHeight * 2
 
@@ -154,9 +154,9 @@ Partial Public Class frmMain
         End If
 
         yposTop += iLineHeight * 4
-        Using _CustomFont = New Font("Times New Roman", 10, FontStyle.Bold)
+        Using HeadingFont = New Font("Times New Roman", 10, FontStyle.Bold)
             sMessage = "SHEAR STUD SUMMARY"
-            e.Graphics.DrawString(sMessage, _CustomFont, Brushes.Black, 100, yposTop)
+            e.Graphics.DrawString(sMessage, HeadingFont, Brushes.Black, 100, yposTop)
         End Using
 
         ' This comparison must match the one at 316, so that "None" in the summary agrees with "No
@@ -164,22 +164,22 @@ Partial Public Class frmMain
         ' stress exactly equal to StressAllow1 goes on to the stud layout.
         If Math.Abs(StressMax1) < StressAllow1 Then
             yposTop += iLineHeight * 2
-            Using _CustomFont = New Font("Times New Roman", 10, FontStyle.Bold)
+            Using HeadingFont = New Font("Times New Roman", 10, FontStyle.Bold)
                 XLocation = 100
                 sMessage = "None"
-                stringSize = e.Graphics.MeasureString(sMessage, _CustomFont)
-                e.Graphics.DrawString(sMessage, _CustomFont, Brushes.Black, XLocation, yposTop)
+                stringSize = e.Graphics.MeasureString(sMessage, HeadingFont)
+                e.Graphics.DrawString(sMessage, HeadingFont, Brushes.Black, XLocation, yposTop)
             End Using
             GoTo NoShearStuds1
         End If
 
         If Math.Abs(StressMax1) > vnMax Then
             yposTop += iLineHeight * 2
-            Using _CustomFont = New Font("Times New Roman", 8, FontStyle.Bold)
+            Using WarningFont = New Font("Times New Roman", 8, FontStyle.Bold)
                 XLocation = 100
                 sMessage = "The Stress is Too High - Shear Studs Are Not Allowed"
-                stringSize = e.Graphics.MeasureString(sMessage, _CustomFont)
-                e.Graphics.DrawString(sMessage, _CustomFont, Brushes.Black, XLocation, yposTop)
+                stringSize = e.Graphics.MeasureString(sMessage, WarningFont)
+                e.Graphics.DrawString(sMessage, WarningFont, Brushes.Black, XLocation, yposTop)
             End Using
             GoTo NoShearStuds1
         End If
@@ -244,9 +244,9 @@ Partial Public Class frmMain
 ' Both the "None" and "too high" branches join here, so section 1 data always prints.
 NoShearStuds1:
         yposTop += iLineHeight * 4
-        Using _CustomFont = New Font("Times New Roman", 10, FontStyle.Bold)
+        Using HeadingFont = New Font("Times New Roman", 10, FontStyle.Bold)
             sMessage = "CRITICAL SECTION #1 DATA"
-            e.Graphics.DrawString(sMessage, _CustomFont, Brushes.Black, 100, yposTop)
+            e.Graphics.DrawString(sMessage, HeadingFont, Brushes.Black, 100, yposTop)
         End Using
 
         yposTop += iLineHeight * 2
@@ -333,11 +333,11 @@ NoShearStuds1:
         ' requested, and Page is reset for the next job.
         If Math.Abs(StressMax1) < StressAllow1 Then
             yposTop += iLineHeight * 2
-            Using _CustomFont = New Font("Times New Roman", 10, FontStyle.Bold)
+            Using HeadingFont = New Font("Times New Roman", 10, FontStyle.Bold)
                 XLocation = 100
                 sMessage = "No Shear Studs Required"
-                stringSize = e.Graphics.MeasureString(sMessage, _CustomFont)
-                e.Graphics.DrawString(sMessage, _CustomFont, Brushes.Black, XLocation, yposTop)
+                stringSize = e.Graphics.MeasureString(sMessage, HeadingFont)
+                e.Graphics.DrawString(sMessage, HeadingFont, Brushes.Black, XLocation, yposTop)
             End Using
             e.HasMorePages = False
             Page = 0
@@ -351,9 +351,9 @@ NoShearStuds1:
         ' the job ends after page one and Page is reset for the next job.
         If Math.Abs(StressMax1) > vnMax Then Page = 0 : StandardFont.Dispose() : Exit Sub
 
-        Using _CustomFont = New Font("Times New Roman", 10, FontStyle.Bold)
+        Using HeadingFont = New Font("Times New Roman", 10, FontStyle.Bold)
             sMessage = "CRITICAL SECTION #2 DATA"
-            e.Graphics.DrawString(sMessage, _CustomFont, Brushes.Black, 100, yposTop)
+            e.Graphics.DrawString(sMessage, HeadingFont, Brushes.Black, 100, yposTop)
         End Using
         ' Section 2 values come from the rail length required for strength. The drawn LRail may be
         ' longer when the minimum governs.
@@ -480,10 +480,10 @@ SecondPage:
         'START SECOND PAGE PRINT-------------------------------------------------------------------
         yposTop = e.MarginBounds.Top
 
-        Using _CustomFont = New Font("Times New Roman", 12, FontStyle.Bold)
+        Using TitleFont = New Font("Times New Roman", 12, FontStyle.Bold)
             sMessage = "LANRIRIX DESIGN"
-            stringSize = e.Graphics.MeasureString(sMessage, _CustomFont)
-            e.Graphics.DrawString(sMessage, _CustomFont, Brushes.Black, 425 - stringSize.Width / 2, yposTop)
+            stringSize = e.Graphics.MeasureString(sMessage, TitleFont)
+            e.Graphics.DrawString(sMessage, TitleFont, Brushes.Black, 425 - stringSize.Width / 2, yposTop)
         End Using
         yposTop += iLineHeight * 2
 
@@ -492,10 +492,10 @@ SecondPage:
         e.Graphics.DrawString(sMessage, StandardFont, Brushes.Black, 425 - stringSize.Width / 2, yposTop)
         yposTop += iLineHeight * 3
 
-        Using _CustomFont = New Font("Times New Roman", 10, FontStyle.Bold)
+        Using HeadingFont = New Font("Times New Roman", 10, FontStyle.Bold)
             sMessage = "SHEAR STUD LAYOUT PLAN VIEW"
-            stringSize = e.Graphics.MeasureString(sMessage, _CustomFont)
-            e.Graphics.DrawString(sMessage, _CustomFont, Brushes.Black, 425 - stringSize.Width / 2, yposTop)
+            stringSize = e.Graphics.MeasureString(sMessage, HeadingFont)
+            e.Graphics.DrawString(sMessage, HeadingFont, Brushes.Black, 425 - stringSize.Width / 2, yposTop)
         End Using
         'Plan View---------------------------------
         'Setup X and Y Offset to plot on page
@@ -956,10 +956,10 @@ SkipLeftRails:
         ' The elevation title is fixed at 750, whatever height the plan reaches.
         yposTop = 750
 
-        Using _CustomFont = New Font("Times New Roman", 10, FontStyle.Bold)
+        Using HeadingFont = New Font("Times New Roman", 10, FontStyle.Bold)
             sMessage = "SHEAR STUD AND RAIL ELEVATION"
-            stringSize = e.Graphics.MeasureString(sMessage, _CustomFont)
-            e.Graphics.DrawString(sMessage, _CustomFont, Brushes.Black, 425 - stringSize.Width / 2, yposTop)
+            stringSize = e.Graphics.MeasureString(sMessage, HeadingFont)
+            e.Graphics.DrawString(sMessage, HeadingFont, Brushes.Black, 425 - stringSize.Width / 2, yposTop)
         End Using
 
         ' All three placements use the same elevation offsets.
