@@ -7,8 +7,8 @@ Partial Public Class frmMain
 
     Private Sub PictureBoxPlanView_Paint(sender As Object, e As PaintEventArgs) Handles PictureBoxPlanView.Paint
         Dim DrawingFont As New Font("Times New Roman", 8)
-        Dim Scale, XIncrement, YIncrement, Divisor As Single
-        Dim RowIndex, SpacingIncrement, Index As Integer
+        Dim Scale, XIncrement, YIncrement, RailSpacing As Single
+        Dim RowIndex, InnerRails, Index As Integer
         Dim sMessage As String
         Dim TextSize As New SizeF
 
@@ -136,14 +136,14 @@ Partial Public Class frmMain
                 ' The two corner rails are always drawn, and any extra rails are spaced evenly
                 ' between them.
                 If RailsInYFace > 2 Then
-                    SpacingIncrement = RailsInYFace - 2
-                    ' Divisor is the spacing between rail left edges. For example, ColXDim = 16,
-                    ' RailW = 1 and 4 rails give 2 inner rails, with Divisor = 15 / 3 = 5, at 5
+                    InnerRails = RailsInYFace - 2
+                    ' RailSpacing is the spacing between rail left edges. For example, ColXDim = 16,
+                    ' RailW = 1 and 4 rails give 2 inner rails, with RailSpacing = 15 / 3 = 5, at 5
                     ' and 10 units from the left face.
-                    Divisor = (ColXDim - RailW) / (SpacingIncrement + 1)
+                    RailSpacing = (ColXDim - RailW) / (InnerRails + 1)
                     XIncrement = 250.0! - (ColXDim * Scale) / 2.0!
-                    For Index = 1 To SpacingIncrement
-                        XIncrement = XIncrement + Divisor * Scale
+                    For Index = 1 To InnerRails
+                        XIncrement = XIncrement + RailSpacing * Scale
                         If ColShape = "Rectangular" Then
                             YIncrement = 250.0! - (ColYDim / 2.0!) * Scale - LRail * Scale
                         Else
@@ -152,11 +152,11 @@ Partial Public Class frmMain
                         e.Graphics.DrawRectangle(Pens.Black, XIncrement, YIncrement, RailW * Scale, LRail * Scale)
                     Next
 
-                    ' The stud columns use the same Divisor steps as the rails, starting from the
-                    ' stud offset of the left corner rail.
+                    ' The stud columns use the same RailSpacing steps as the rails, starting from
+                    ' the stud offset of the left corner rail.
                     XIncrement = 250.0! - (ColXDim * Scale) / 2.0! - ((1.5 - RailW) / 2.0) * Scale 'Add stud spacing for out-of-plane direction
-                    For Index = 1 To SpacingIncrement
-                        XIncrement = XIncrement + Divisor * Scale
+                    For Index = 1 To InnerRails
+                        XIncrement = XIncrement + RailSpacing * Scale
                         If ColShape = "Rectangular" Then
                             YIncrement = 250.0! - (ColYDim * Scale) / 2.0! - So * Scale - 0.75 * Scale
                         Else
@@ -204,11 +204,11 @@ Partial Public Class frmMain
             Next
 
             If RailsInYFace > 2 Then
-                SpacingIncrement = RailsInYFace - 2
-                Divisor = (ColXDim - RailW) / (SpacingIncrement + 1)
+                InnerRails = RailsInYFace - 2
+                RailSpacing = (ColXDim - RailW) / (InnerRails + 1)
                 XIncrement = 250.0! - (ColXDim * Scale) / 2.0!
-                For Index = 1 To SpacingIncrement
-                    XIncrement = XIncrement + Divisor * Scale
+                For Index = 1 To InnerRails
+                    XIncrement = XIncrement + RailSpacing * Scale
                     If ColShape = "Rectangular" Then
                         YIncrement = 250.0! - (ColYDim / 2.0!) * Scale - LRail * Scale + LRail * Scale + ColYDim * Scale
                     Else
@@ -220,8 +220,8 @@ Partial Public Class frmMain
                 Next
 
                 XIncrement = 250.0! - (ColXDim * Scale) / 2.0! - ((1.5 - RailW) / 2.0) * Scale 'Add stud spacing for out-of-plane direction
-                For Index = 1 To SpacingIncrement
-                    XIncrement = XIncrement + Divisor * Scale
+                For Index = 1 To InnerRails
+                    XIncrement = XIncrement + RailSpacing * Scale
                     If ColShape = "Rectangular" Then
                         YIncrement = 250.0! - (ColYDim * Scale) / 2.0! - So * Scale - 0.75 * Scale + LRail * Scale + ColYDim * Scale
                     Else
@@ -273,9 +273,9 @@ Partial Public Class frmMain
                 Next
 
                 If RailsInXFace > 2 Then
-                    SpacingIncrement = RailsInXFace - 2
+                    InnerRails = RailsInXFace - 2
                     ' The spacing matches the Y-face case, but it runs along ColYDim.
-                    Divisor = (ColYDim - RailW) / (SpacingIncrement + 1)
+                    RailSpacing = (ColYDim - RailW) / (InnerRails + 1)
                     If ColShape = "Rectangular" Then
                         XIncrement = 250.0! - (ColXDim * Scale) / 2.0! - LRail * Scale
                     Else
@@ -283,21 +283,21 @@ Partial Public Class frmMain
                     End If
                     ' The rails step down from the column's top face.
                     YIncrement = 250.0! - (ColYDim / 2.0!) * Scale
-                    For Index = 1 To SpacingIncrement
-                        YIncrement = YIncrement + Divisor * Scale
+                    For Index = 1 To InnerRails
+                        YIncrement = YIncrement + RailSpacing * Scale
                         e.Graphics.DrawRectangle(Pens.Black, XIncrement, YIncrement, LRail * Scale, RailW * Scale)
                     Next
 
                     ' Stud rows for the inner rails restart from the bottom rail's centre and step
-                    ' upward by Divisor.
+                    ' upward by RailSpacing.
                     YIncrement = 250.0! + (ColYDim / 2.0!) * Scale - RailW / 2.0! * Scale - 0.75 * Scale
-                    For Index = 1 To SpacingIncrement
+                    For Index = 1 To InnerRails
                         If ColShape = "Rectangular" Then
                             XIncrement = 250.0! - (ColXDim * Scale) / 2.0! - LRail * Scale + So * Scale - 0.75 * Scale
                         Else
                             XIncrement = 250.0! - (ColDia * Scale) / 2.0! - LRail * Scale + So * Scale - 0.75 * Scale
                         End If
-                        YIncrement = YIncrement - Divisor * Scale
+                        YIncrement = YIncrement - RailSpacing * Scale
                         x = 1.5 * Scale
                         y = 1.5 * Scale
                         e.Graphics.DrawEllipse(Pens.Black, XIncrement, YIncrement, x, y)
@@ -338,8 +338,8 @@ Partial Public Class frmMain
             Next
 
             If RailsInXFace > 2 Then
-                SpacingIncrement = RailsInXFace - 2
-                Divisor = (ColYDim - RailW) / (SpacingIncrement + 1)
+                InnerRails = RailsInXFace - 2
+                RailSpacing = (ColYDim - RailW) / (InnerRails + 1)
                 If ColShape = "Rectangular" Then
                     XIncrement = 250.0! + (ColXDim * Scale) / 2.0!
                 Else
@@ -347,21 +347,21 @@ Partial Public Class frmMain
                 End If
                 ' The right-face inner rails also step down from the column's top face.
                 YIncrement = 250.0! - (ColYDim / 2.0!) * Scale
-                For Index = 1 To SpacingIncrement
-                    YIncrement = YIncrement + Divisor * Scale
+                For Index = 1 To InnerRails
+                    YIncrement = YIncrement + RailSpacing * Scale
                     e.Graphics.DrawRectangle(Pens.Black, XIncrement, YIncrement, LRail * Scale, RailW * Scale)
                 Next
 
                 ' As on the left face, inner stud rows start at the bottom rail's centre and move
-                ' up by Divisor.
+                ' up by RailSpacing.
                 YIncrement = 250.0! + (ColYDim / 2.0!) * Scale - RailW / 2.0! * Scale - 0.75 * Scale
-                For Index = 1 To SpacingIncrement
+                For Index = 1 To InnerRails
                     If ColShape = "Rectangular" Then
                         XIncrement = 250.0! + (ColXDim * Scale) / 2.0! + So * Scale - 0.75 * Scale
                     Else
                         XIncrement = 250.0! + (ColDia * Scale) / 2.0! + So * Scale - 0.75 * Scale
                     End If
-                    YIncrement = YIncrement - Divisor * Scale
+                    YIncrement = YIncrement - RailSpacing * Scale
                     x = 1.5 * Scale
                     y = 1.5 * Scale
                     e.Graphics.DrawEllipse(Pens.Black, XIncrement, YIncrement, x, y)

@@ -670,13 +670,13 @@ SecondPage:
                 ' RailsInYFace includes the two corner rails already drawn. The rest are spaced
                 ' evenly over ColXDim - RailW. For example, with 24 in., RailW 1 and 4 rails, the
                 ' step is 23/3 ≈ 7.67 in.
-                Dim numSegments As Integer = RailsInYFace - 2
-                Dim XIncrementLength = (ColXDim - RailW) / (numSegments + 1)
+                Dim InnerRails As Integer = RailsInYFace - 2
+                Dim RailSpacing = (ColXDim - RailW) / (InnerRails + 1)
                 ValueX = 250 - ColXDim * scale / 2 + XOffset
 
                 'Do the rails
-                For i = 1 To numSegments
-                    ValueX = ValueX + (XIncrementLength) * scale
+                For i = 1 To InnerRails
+                    ValueX = ValueX + (RailSpacing) * scale
                     If ColShape = "Rectangular" Then
                         ' For round columns the extra rails start at the circle edge (ColDia/2).
                         ' The two corner rails start at the equivalent-square face (ColXDim/2).
@@ -691,8 +691,8 @@ SecondPage:
 
                 'Row 1 (Closest to X axis)
                 ValueX = 250 - ColXDim * scale / 2 - (1.5 - RailW) / 2 * scale + XOffset
-                For i = 1 To numSegments
-                    ValueX = ValueX + (XIncrementLength) * scale
+                For i = 1 To InnerRails
+                    ValueX = ValueX + (RailSpacing) * scale
                     If ColShape = "Rectangular" Then
                         ValueY = 250 - ColYDim * scale / 2 - So * scale - 0.75 * scale + Yoffset
                     Else
@@ -752,13 +752,13 @@ SkipTopRails:
 
             'Do extra rails in the y face if needed------------------------------------------------
             If RailsInYFace > 2 Then
-                Dim numSegments As Integer = RailsInYFace - 2
-                Dim XIncrementLength = (ColXDim - RailW) / (numSegments + 1)
+                Dim InnerRails As Integer = RailsInYFace - 2
+                Dim RailSpacing = (ColXDim - RailW) / (InnerRails + 1)
                 ValueX = 250 - ColXDim * scale / 2 + XOffset
 
                 'Do the rails
-                For i = 1 To numSegments
-                    ValueX = ValueX + (XIncrementLength) * scale
+                For i = 1 To InnerRails
+                    ValueX = ValueX + (RailSpacing) * scale
                     If ColShape = "Rectangular" Then
                         ValueY = 250 - ColYDim / 2 * scale - LRail * scale + LRail * scale + ColYDim * scale + Yoffset
                     Else
@@ -772,8 +772,8 @@ SkipTopRails:
 
                 'Row 1 (Closest to X axis)
                 ValueX = 250 - ColXDim * scale / 2 - (1.5 - RailW) / 2 * scale + XOffset
-                For i = 1 To numSegments
-                    ValueX = ValueX + (XIncrementLength) * scale
+                For i = 1 To InnerRails
+                    ValueX = ValueX + (RailSpacing) * scale
                     If ColShape = "Rectangular" Then
                         ValueY = 250 - ColYDim * scale / 2 - So * scale - 0.75 * scale + LRail * scale + ColYDim * scale + Yoffset
                     Else
@@ -836,8 +836,8 @@ SkipTopRails:
 
             'Do extra rails in the x face if needed------------------------------------------------
             If RailsInXFace > 2 Then
-                Dim numSegments As Integer = RailsInXFace - 2
-                Dim YIncrementLength = (ColYDim - RailW) / (numSegments + 1)
+                Dim InnerRails As Integer = RailsInXFace - 2
+                Dim RailSpacing = (ColYDim - RailW) / (InnerRails + 1)
                 If ColShape = "Rectangular" Then
                     ValueX = 250 - ColXDim * scale / 2 - LRail * scale + XOffset
                 Else
@@ -846,8 +846,8 @@ SkipTopRails:
 
                 'Do the rails, stepping down from the column's top face
                 ValueY = 250 - ColYDim / 2 * scale + Yoffset
-                For i = 1 To numSegments
-                    ValueY = ValueY + (YIncrementLength) * scale
+                For i = 1 To InnerRails
+                    ValueY = ValueY + (RailSpacing) * scale
                     e.Graphics.DrawRectangle(Pens.Black, ValueX, ValueY, LRail * scale, RailW * scale)
                 Next i
 
@@ -855,13 +855,13 @@ SkipTopRails:
 
                 'Row 1 (Closest to Y axis)
                 ValueY = 250 + ColYDim / 2 * scale - RailW / 2 * scale - 0.75 * scale + Yoffset
-                For i = 1 To numSegments
+                For i = 1 To InnerRails
                     If ColShape = "Rectangular" Then
                         ValueX = 250 - ColXDim * scale / 2 - LRail * scale + So * scale - 0.75 * scale + XOffset
                     Else
                         ValueX = 250 - ColDia * scale / 2 - LRail * scale + So * scale - 0.75 * scale + XOffset
                     End If
-                    ValueY = ValueY - (YIncrementLength) * scale
+                    ValueY = ValueY - (RailSpacing) * scale
                     x = 1.5 * scale
                     y = 1.5 * scale
 
@@ -912,8 +912,8 @@ SkipLeftRails:
 
             'Do extra rails in the x face if needed------------------------------------------------
             If RailsInXFace > 2 Then
-                Dim numSegments As Integer = RailsInXFace - 2
-                Dim YIncrementLength = (ColYDim - RailW) / (numSegments + 1)
+                Dim InnerRails As Integer = RailsInXFace - 2
+                Dim RailSpacing = (ColYDim - RailW) / (InnerRails + 1)
                 If ColShape = "Rectangular" Then
                     ValueX = 250 + ColXDim * scale / 2 + XOffset
                 Else
@@ -922,8 +922,8 @@ SkipLeftRails:
 
                 'Do the rails, stepping down from the column's top face
                 ValueY = 250 - ColYDim / 2 * scale + Yoffset
-                For i = 1 To numSegments
-                    ValueY = ValueY + (YIncrementLength) * scale
+                For i = 1 To InnerRails
+                    ValueY = ValueY + (RailSpacing) * scale
                     e.Graphics.DrawRectangle(Pens.Black, ValueX, ValueY, LRail * scale, RailW * scale)
                 Next i
 
@@ -931,13 +931,13 @@ SkipLeftRails:
 
                 'Row 1 (Closest to X axis)
                 ValueY = 250 + ColYDim / 2 * scale - RailW / 2 * scale - 0.75 * scale + Yoffset
-                For i = 1 To numSegments
+                For i = 1 To InnerRails
                     If ColShape = "Rectangular" Then
                         ValueX = 250 + ColXDim * scale / 2 + So * scale - 0.75 * scale + XOffset
                     Else
                         ValueX = 250 + ColDia * scale / 2 + So * scale - 0.75 * scale + XOffset
                     End If
-                    ValueY = ValueY - (YIncrementLength) * scale
+                    ValueY = ValueY - (RailSpacing) * scale
                     x = 1.5 * scale
                     y = 1.5 * scale
 
