@@ -159,9 +159,9 @@ Partial Public Class frmMain
             e.Graphics.DrawString(sMessage, HeadingFont, Brushes.Black, 100, yposTop)
         End Using
 
-        ' This comparison must match the one at 316, so that "None" in the summary agrees with "No
-        ' Shear Studs Required" and with the early end of the job. It uses strict less-than, so a
-        ' stress exactly equal to StressAllow1 goes on to the stud layout.
+        ' This comparison must match the one before "No Shear Studs Required" below, so that
+        ' "None" in the summary agrees with it and with the early end of the job. It uses strict
+        ' less-than, so a stress exactly equal to StressAllow1 goes on to the stud layout.
         If Math.Abs(StressMax1) < StressAllow1 Then
             yposTop += iLineHeight * 2
             Using HeadingFont = New Font("Times New Roman", 10, FontStyle.Bold)
@@ -199,8 +199,8 @@ Partial Public Class frmMain
 
         XLocation += stringSize.Width
         ' In VB, + binds tighter than &, so the three values are added before the text is joined.
-        ' For example, 5.625 + 0.5 + 0.375 prints 6.5in. StemHeight is assigned only at 924 on
-        ' page two, so this line shows the value left from an earlier call.
+        ' For example, 5.625 + 0.5 + 0.375 prints 6.5in. StemHeight is not assigned on this page,
+        ' so this line shows the value left from an earlier drawing of the elevation.
         sMessage = " Total Assembly Height: " & StemHeight + HeadT + RailT & "in."
         stringSize = e.Graphics.MeasureString(sMessage, StandardFont)
         e.Graphics.DrawString(sMessage, StandardFont, Brushes.Black, XLocation, yposTop)
@@ -1082,7 +1082,7 @@ SkipLeftRails:
             e.Graphics.DrawLine(ArrowPen, ValueX + StudDia * scale, ValueY, ValueX + StudDia * scale + 6, ValueY)
             e.Graphics.DrawLine(Pens.Black, ValueX - 20, ValueY, ValueX + StudDia * scale + 20, ValueY)
             ' Only these four diameters get a fraction label. Any other StudDia leaves sMessage
-            ' holding the head-diameter text set at 999. The exact equality works because all four
+            ' holding the head-diameter text set above. The exact equality works because all four
             ' values are exact binary fractions.
             If StudDia = 0.375 Then sMessage = "3/8"""
             If StudDia = 0.5 Then sMessage = "1/2"""
