@@ -285,7 +285,7 @@ Module modBuildSection1Properties
                 ' used. ConcFc is capped at 4900 so its root never exceeds 70. Dividing by 1000
                 ' gives ksi when ConcFc and Prestress are in psi.
                 BetaP1 = Math.Min(3.5, (40 * EffD / Bo1 + 1.5))
-                StressAllow1 = (0.75 * (BetaP1 * Math.Min(ConcFc, 4900) ^ (0.5) + 0.3 * Prestress)) /
+                StressAllow1 = (phi * (BetaP1 * Math.Min(ConcFc, 4900) ^ (0.5) + 0.3 * Prestress)) /
                     1000
                 Exit Sub
             End If
