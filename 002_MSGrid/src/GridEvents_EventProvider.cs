@@ -29,7 +29,7 @@ namespace MSGrid
 			// to select which connection point to use.
 			System.Guid aGUID = new System.Guid(new byte[]{0x41,0x25,0x39,0xF4,0xFE,0xC,0x1B,0x10,0xB2,0x2E,0x00,0xAA,0x00,0x37,0xB2,0xFC});
 			m_ConnectionPointContainer.FindConnectionPoint(ref aGUID, out aPoint);
-			this.m_ConnectionPoint =(System.Runtime.InteropServices.ComTypes.IConnectionPoint)aPoint;
+			this.m_ConnectionPoint = aPoint;
 			m_aEventSinkHelpers = new System.Collections.ArrayList();
 		}
 
@@ -45,13 +45,10 @@ namespace MSGrid
 					Init();
 				}
 				GridEvents_SinkHelper aSink = new GridEvents_SinkHelper();
-				int aCookie = 0;
 				// Advise runs before the sink is stored. If it throws, the sink is never added, so
-				// no cookie exists that a later remove would try to Unadvise.
-				m_ConnectionPoint.Advise(aSink, out aCookie);
-				// The cookie is kept on the sink because Unadvise needs the exact value returned
-				// here to end this connection.
-				aSink.m_dwCookie = aCookie;
+				// no cookie exists that a later remove would try to Unadvise. The cookie is kept on
+				// the sink because Unadvise needs the exact value returned here to end this connection.
+				m_ConnectionPoint.Advise(aSink, out aSink.m_dwCookie);
 
 				aSink.m_RowColChangeDelegate = handler;
 
@@ -109,9 +106,7 @@ namespace MSGrid
 					Init();
 				}
 				GridEvents_SinkHelper aSink = new GridEvents_SinkHelper();
-				int aCookie = 0;
-				m_ConnectionPoint.Advise(aSink, out aCookie);
-				aSink.m_dwCookie = aCookie;
+				m_ConnectionPoint.Advise(aSink, out aSink.m_dwCookie);
 
 				aSink.m_SelChangeDelegate = handler;
 
@@ -152,9 +147,7 @@ namespace MSGrid
 					Init();
 				}
 				GridEvents_SinkHelper aSink = new GridEvents_SinkHelper();
-				int aCookie = 0;
-				m_ConnectionPoint.Advise(aSink, out aCookie);
-				aSink.m_dwCookie = aCookie;
+				m_ConnectionPoint.Advise(aSink, out aSink.m_dwCookie);
 
 				aSink.m_ClickDelegate = handler;
 
@@ -195,9 +188,7 @@ namespace MSGrid
 					Init();
 				}
 				GridEvents_SinkHelper aSink = new GridEvents_SinkHelper();
-				int aCookie = 0;
-				m_ConnectionPoint.Advise(aSink, out aCookie);
-				aSink.m_dwCookie = aCookie;
+				m_ConnectionPoint.Advise(aSink, out aSink.m_dwCookie);
 
 				aSink.m_DblClickDelegate = handler;
 
@@ -238,9 +229,7 @@ namespace MSGrid
 					Init();
 				}
 				GridEvents_SinkHelper aSink = new GridEvents_SinkHelper();
-				int aCookie = 0;
-				m_ConnectionPoint.Advise(aSink, out aCookie);
-				aSink.m_dwCookie = aCookie;
+				m_ConnectionPoint.Advise(aSink, out aSink.m_dwCookie);
 
 				aSink.m_KeyDownDelegate = handler;
 
@@ -281,9 +270,7 @@ namespace MSGrid
 					Init();
 				}
 				GridEvents_SinkHelper aSink = new GridEvents_SinkHelper();
-				int aCookie = 0;
-				m_ConnectionPoint.Advise(aSink, out aCookie);
-				aSink.m_dwCookie = aCookie;
+				m_ConnectionPoint.Advise(aSink, out aSink.m_dwCookie);
 
 				aSink.m_KeyPressDelegate = handler;
 
@@ -324,9 +311,7 @@ namespace MSGrid
 					Init();
 				}
 				GridEvents_SinkHelper aSink = new GridEvents_SinkHelper();
-				int aCookie = 0;
-				m_ConnectionPoint.Advise(aSink, out aCookie);
-				aSink.m_dwCookie = aCookie;
+				m_ConnectionPoint.Advise(aSink, out aSink.m_dwCookie);
 
 				aSink.m_KeyUpDelegate = handler;
 
@@ -367,9 +352,7 @@ namespace MSGrid
 					Init();
 				}
 				GridEvents_SinkHelper aSink = new GridEvents_SinkHelper();
-				int aCookie = 0;
-				m_ConnectionPoint.Advise(aSink, out aCookie);
-				aSink.m_dwCookie = aCookie;
+				m_ConnectionPoint.Advise(aSink, out aSink.m_dwCookie);
 
 				aSink.m_MouseDownDelegate = handler;
 
@@ -410,9 +393,7 @@ namespace MSGrid
 					Init();
 				}
 				GridEvents_SinkHelper aSink = new GridEvents_SinkHelper();
-				int aCookie = 0;
-				m_ConnectionPoint.Advise(aSink, out aCookie);
-				aSink.m_dwCookie = aCookie;
+				m_ConnectionPoint.Advise(aSink, out aSink.m_dwCookie);
 
 				aSink.m_MouseMoveDelegate = handler;
 
@@ -453,9 +434,7 @@ namespace MSGrid
 					Init();
 				}
 				GridEvents_SinkHelper aSink = new GridEvents_SinkHelper();
-				int aCookie = 0;
-				m_ConnectionPoint.Advise(aSink, out aCookie);
-				aSink.m_dwCookie = aCookie;
+				m_ConnectionPoint.Advise(aSink, out aSink.m_dwCookie);
 
 				aSink.m_MouseUpDelegate = handler;
 
